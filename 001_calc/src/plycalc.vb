@@ -78,7 +78,7 @@ Module plycalc
                     var = My.Computer.FileSystem.ReadAllText(grouping & ".var")
                     args.Add(var)
                 Else
-                    If CDbl(grouping) = grouping Then
+                    If IsNumeric(grouping) Then
                         args.Add(grouping)
                     Else
                         Console.WriteLine("SYNTAX ERROR")
