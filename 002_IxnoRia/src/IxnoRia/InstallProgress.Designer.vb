@@ -1,4 +1,5 @@
 Namespace IxnoRia
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class InstallProgress
     Inherits System.Windows.Forms.Form
 

@@ -83,8 +83,8 @@ Public Class MetroButton
         If usehovimg = True Then
 
             preimg = Me.Image
-            ' Pressing shows HoverImage, and MouseUp restores the image saved here.
-            Me.Image = HoverImage
+            ' Pressing shows ActiveImage, and MouseUp restores the image saved here.
+            Me.Image = ActiveImage
 
         End If
 

@@ -66,10 +66,10 @@ Public Class SetupDataCollect
     ''' <param name="sender">Objeto emisor</param>
     ''' <param name="e">Evento</param>
     Private Sub BrowseBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseBtn.Click
-        FolderBrowserDialog.ShowDialog()
-        ' On Cancel, SelectedPath keeps its last value, so the box is set to that path and any
-        ' typed folder is replaced.
-        InstallOnBox.Text = (FolderBrowserDialog.SelectedPath)
+        ' On Cancel the box keeps the folder it holds, typed or browsed.
+        If FolderBrowserDialog.ShowDialog() = DialogResult.OK Then
+            InstallOnBox.Text = (FolderBrowserDialog.SelectedPath)
+        End If
     End Sub
     ''' <summary>
     ''' Evento que se dispara cuando se hace click en el botón cancelar.

@@ -1,0 +1,2 @@
+@echo Hello from Example App.
+@pause

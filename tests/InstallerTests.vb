@@ -1,0 +1,73 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Drives the installer's forms in this process, with a package folder as the current directory.
+''' </summary>
+Public Class InstallerTests
+    Implements IDisposable
+    Private ReadOnly package As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    Private ReadOnly name As String = "IxnoRiaTest" & Path.GetFileNameWithoutExtension(package)
+    Private ReadOnly startFolder As String = Environment.CurrentDirectory
+
+    Public Sub New()
+        File.WriteAllText(Path.Combine(package, "setup.conf"), name & " App" & vbCrLf & name & vbCrLf & name & " Title" & vbCrLf & "run.exe" & vbCrLf)
+        File.WriteAllText(Path.Combine(package, "files.DAT"), "run.exe" & vbCrLf & "notes.txt" & vbCrLf)
+        File.WriteAllText(Path.Combine(package, "run.exe"), "program")
+        File.WriteAllText(Path.Combine(package, "notes.txt"), "notes")
+        File.WriteAllText(Path.Combine(package, "unins.exe"), "uninstaller")
+        File.WriteAllText(Path.Combine(package, "registry.DAT"), "")
+        File.WriteAllText(Path.Combine(package, "license.rtf"), "{\rtf1\ansi Free to use.\par}")
+        Environment.CurrentDirectory = package
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Environment.CurrentDirectory = startFolder
+        For Each lnk As String In {name & " Title", "Uninstall " & name & " App"}
+            File.Delete(Path.Combine(My.Computer.FileSystem.SpecialDirectories.Programs, lnk & ".lnk"))
+        Next
+        Directory.Delete(package, True)
+    End Sub
+
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub SetupScreenShowsPackage(ByVal withLicense As Boolean)
+        If Not withLicense Then File.Delete("license.rtf")
+        Using form As New IxnoRia.SetupDataCollect()
+            form.Show()
+            Assert.Equal(My.Computer.FileSystem.SpecialDirectories.ProgramFiles & "\" & name, form.Controls("InstallOnBox").Text)
+            Assert.StartsWith("You're about to install " & name & " App in your computer.", form.Controls("AppInfoDesc").Text)
+            Assert.Equal(If(withLicense, "Free to use.", ""), form.Controls("License").Text.Trim())
+        End Using
+    End Sub
+
+    Private Class PressableButton
+        Inherits IxnoRia.MetroButton
+        Public Sub Raise(ByVal e As String)
+            Dim mouse As New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)
+            Select Case e
+                Case "Enter" : OnMouseEnter(EventArgs.Empty)
+                Case "Leave" : OnMouseLeave(EventArgs.Empty)
+                Case "Down" : OnMouseDown(mouse)
+                Case "Up" : OnMouseUp(mouse)
+            End Select
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub MetroButtonSwapsColoursAndImages()
+        Dim normal As New Bitmap(1, 1), hover As New Bitmap(1, 1), active As New Bitmap(1, 1)
+        Using button As New PressableButton With {.BackColor = Color.Red, .HoverColor = Color.SkyBlue, .Image = normal, .HoverImage = hover, .ActiveImage = active, .UseActiveAndHoverImages = True}
+            button.Raise("Enter")
+            Assert.Equal(Color.SkyBlue, button.BackColor)
+            Assert.Same(hover, button.Image)
+            button.Raise("Down")
+            Assert.Same(active, button.Image)
+            button.Raise("Up")
+            Assert.Same(hover, button.Image)
+            button.Raise("Leave")
+            Assert.Equal(Color.Red, button.BackColor)
+            Assert.Same(normal, button.Image)
+        End Using
+    End Sub
+End Class
