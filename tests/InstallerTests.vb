@@ -70,4 +70,32 @@ Public Class InstallerTests
             Assert.Same(normal, button.Image)
         End Using
     End Sub
+
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub InstallsPackage(ByVal withRegistry As Boolean)
+        Dim key As String = "HKEY_CURRENT_USER\Software\" & name
+        File.WriteAllText("registry.DAT", If(withRegistry, key & "=Folder=installed" & vbCrLf, ""))
+        Dim target As String = Path.Combine(package, "target")
+        Using form As New IxnoRia.InstallProgress()
+            form.Show()
+            form.performsetup(name & " App", target, "run.exe", name & " Title")
+            For Each copied As String In {"run.exe", "notes.txt", "unins.exe", "files.DAT"}
+                Assert.Equal(File.ReadAllText(copied), File.ReadAllText(Path.Combine(target, copied)))
+            Next
+            Assert.Equal(name & " App", File.ReadAllText(Path.Combine(target, "$appname.app")))
+            If withRegistry Then
+                Assert.Equal("installed", My.Computer.Registry.GetValue(key, "Folder", Nothing))
+                My.Computer.Registry.CurrentUser.DeleteSubKey("Software\" & name)
+            End If
+            Dim programs As String = My.Computer.FileSystem.SpecialDirectories.Programs
+            Assert.Contains("TargetPath=" & target & "\run.exe", File.ReadAllText(Path.Combine(programs, name & " Title.lnk")))
+            Assert.Contains("TargetPath=" & target & "\unins.exe", File.ReadAllText(Path.Combine(programs, "Uninstall " & name & " App.lnk")))
+            Assert.Equal("Cerrar", form.Controls("CancelBtn").Text)
+            form.Refresh()
+            Dim shapes As Microsoft.VisualBasic.PowerPacks.ShapeContainer = form.Controls("ShapeContainer1")
+            Assert.Equal(450, CType(shapes.Shapes.Single(Function(s) s.Name = "ProgBarFore"), Microsoft.VisualBasic.PowerPacks.RectangleShape).Width)
+        End Using
+    End Sub
 End Class

@@ -7,8 +7,7 @@ Public Class InstallProgress
     Dim path As String
     Private Sub CreateShortCut(ByVal FileName As String, ByVal Title As String, ByVal SetupPath As String, ByVal AppName As String)
         Try
-            Dim shellType As Type = Type.GetTypeFromCLSID(New Guid("72C24DD5-D70A-438B-8A42-98424B88AFB8"))
-            Dim shell As IWshRuntimeLibrary.WshShell = CType(Activator.CreateInstance(shellType), IWshRuntimeLibrary.WshShell)
+            Dim shell As IWshRuntimeLibrary.WshShell = CType(CreateObject("WScript.Shell"), IWshRuntimeLibrary.WshShell)
             ' The shortcut goes in the current user's Start Menu Programs folder as Title.lnk.
             Dim mylnk As IWshRuntimeLibrary.IWshShortcut = CType(shell.CreateShortcut(My.Computer.FileSystem.SpecialDirectories.Programs + "\" + Title + ".lnk"), IWshRuntimeLibrary.IWshShortcut)
             With mylnk
