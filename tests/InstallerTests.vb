@@ -98,4 +98,35 @@ Public Class InstallerTests
             Assert.Equal(450, CType(shapes.Shapes.Single(Function(s) s.Name = "ProgBarFore"), Microsoft.VisualBasic.PowerPacks.RectangleShape).Width)
         End Using
     End Sub
+
+    Private Function Xdotool(ByVal args As String) As String
+        Using p As Process = Process.Start(New ProcessStartInfo("timeout", "30 xdotool " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim output As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return output.Trim()
+        End Using
+    End Function
+
+    Private Sub Click(ByVal window As String)
+        Xdotool("mousemove --window " & window & " 5 5 click 1")
+    End Sub
+
+    <Fact>
+    Public Sub AnsweringNoToACopyErrorRemovesTheTarget()
+        File.AppendAllText("files.DAT", "missing.txt" & vbCrLf)
+        Dim target As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles & "/" & name
+        Dim setup As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "App.exe") & """") With {.UseShellExecute = False, .WorkingDirectory = package})
+        Try
+            Click(Xdotool("search --sync --onlyvisible --name ""^I accept, install$"""))
+            Dim no As String = Xdotool("search --sync --onlyvisible --name ""^No$""")
+            Assert.True(File.Exists(Path.Combine(target, "run.exe")))
+            Click(no)
+            Click(Xdotool("search --sync --onlyvisible --name ""^OK$"""))
+            Assert.True(setup.WaitForExit(30000))
+            Assert.False(Directory.Exists(target))
+        Finally
+            If Not setup.HasExited Then setup.Kill()
+            If Directory.Exists(target) Then Directory.Delete(target, True)
+        End Try
+    End Sub
 End Class

@@ -133,7 +133,7 @@ Public Class InstallProgress
 
         Try
             ' Errors are ignored so the message and End are always reached.
-            My.Computer.FileSystem.DeleteDirectory(AppPath, DeleteDirectoryOption.DeleteAllContents, RecycleOption.DeletePermanently)
+            My.Computer.FileSystem.DeleteDirectory(AppPath, DeleteDirectoryOption.DeleteAllContents)
         Catch ex As Exception
         End Try
 
