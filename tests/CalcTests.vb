@@ -2,18 +2,10 @@
 ''' Runs calc.exe under mono in a fresh folder, as a user does, and reads what it prints and writes.
 ''' </summary>
 Public Class CalcTests
-    Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    Private ReadOnly folder As String = NewFolder()
 
     Private Function Calc(ByVal ParamArray args As String()) As String
-        Dim start As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "calc.exe") & """ " & String.Join(" ", args))
-        start.WorkingDirectory = folder
-        start.UseShellExecute = False
-        start.RedirectStandardOutput = True
-        Using p As Process = Process.Start(start)
-            Dim output As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return output
-        End Using
+        Return Output(StartBuilt("calc.exe", folder, String.Join(" ", args), True))
     End Function
 
     Private Function Read(ByVal name As String) As String

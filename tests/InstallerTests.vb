@@ -5,7 +5,7 @@
 ''' </summary>
 Public Class InstallerTests
     Implements IDisposable
-    Private ReadOnly package As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    Private ReadOnly package As String = NewFolder()
     Private ReadOnly name As String = "IxnoRiaTest" & Path.GetFileNameWithoutExtension(package)
     Private ReadOnly startFolder As String = Environment.CurrentDirectory
 
@@ -100,11 +100,7 @@ Public Class InstallerTests
     End Sub
 
     Private Function Xdotool(ByVal args As String) As String
-        Using p As Process = Process.Start(New ProcessStartInfo("timeout", "30 xdotool " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim output As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return output.Trim()
-        End Using
+        Return Output(Start("timeout", "30 xdotool " & args, package, True)).Trim()
     End Function
 
     Private Sub Click(ByVal window As String)
@@ -115,7 +111,7 @@ Public Class InstallerTests
     Public Sub AnsweringNoToACopyErrorRemovesTheTarget()
         File.AppendAllText("files.DAT", "missing.txt" & vbCrLf)
         Dim target As String = My.Computer.FileSystem.SpecialDirectories.ProgramFiles & "/" & name
-        Dim setup As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "App.exe") & """") With {.UseShellExecute = False, .WorkingDirectory = package})
+        Dim setup As Process = StartBuilt("App.exe", package)
         Try
             Click(Xdotool("search --sync --onlyvisible --name ""^I accept, install$"""))
             Dim no As String = Xdotool("search --sync --onlyvisible --name ""^No$""")
