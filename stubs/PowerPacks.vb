@@ -27,7 +27,8 @@ Namespace Microsoft.VisualBasic.PowerPacks
         End Property
 
         Protected Sub Repaint()
-            If Container IsNot Nothing Then Container.Invalidate()
+            ' At once, since the installer changes the bar while it holds the UI thread.
+            If Container IsNot Nothing Then Container.Refresh()
         End Sub
 
         Friend MustOverride Sub Draw(ByVal g As Graphics)

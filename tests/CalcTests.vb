@@ -37,6 +37,8 @@ Public Class CalcTests
         Assert.Equal("ARGUMENT ERROR: no arguments specified." & Environment.NewLine, Calc())
         Assert.StartsWith("SYNTAX ERROR" & Environment.NewLine, Calc("2", "3", "#", "2"))
         Assert.Contains("Syntax error: variable type not correct. Variable was #", Read("log.log"))
+        Assert.StartsWith("VARIABLE ERROR" & Environment.NewLine, Calc("missing", "1", "1"))
+        Assert.Contains("Variable error: ", Read("log.log"))
     End Sub
 
     <Theory>

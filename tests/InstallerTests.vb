@@ -38,6 +38,12 @@ Public Class InstallerTests
             Assert.Equal(My.Computer.FileSystem.SpecialDirectories.ProgramFiles & "\" & name, form.Controls("InstallOnBox").Text)
             Assert.StartsWith("You're about to install " & name & " App in your computer.", form.Controls("AppInfoDesc").Text)
             Assert.Equal(If(withLicense, "Free to use.", ""), form.Controls("License").Text.Trim())
+            form.Controls("InstallOnBox").Text = "/srv/typed"
+            Using closer As New Timer With {.Interval = 500, .Enabled = True}
+                AddHandler closer.Tick, Sub() Application.OpenForms.Cast(Of Form).Last().DialogResult = DialogResult.Cancel
+                CType(form.Controls("BrowseBtn"), Button).PerformClick()
+            End Using
+            Assert.Equal("/srv/typed", form.Controls("InstallOnBox").Text)
         End Using
     End Sub
 
@@ -93,7 +99,6 @@ Public Class InstallerTests
             Assert.Contains("TargetPath=" & target & "\run.exe", File.ReadAllText(Path.Combine(programs, name & " Title.lnk")))
             Assert.Contains("TargetPath=" & target & "\unins.exe", File.ReadAllText(Path.Combine(programs, "Uninstall " & name & " App.lnk")))
             Assert.Equal("Cerrar", form.Controls("CancelBtn").Text)
-            form.Refresh()
             Dim shapes As Microsoft.VisualBasic.PowerPacks.ShapeContainer = form.Controls("ShapeContainer1")
             Assert.Equal(450, CType(shapes.Shapes.Single(Function(s) s.Name = "ProgBarFore"), Microsoft.VisualBasic.PowerPacks.RectangleShape).Width)
         End Using

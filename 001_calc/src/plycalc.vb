@@ -75,8 +75,14 @@ Module plycalc
             Else
                 ' Any letter in the argument makes it a variable name, read from its .var file.
                 If UCase(grouping) <> LCase(grouping) Then
+                    Err.Clear()
                     var = My.Computer.FileSystem.ReadAllText(grouping & ".var")
-                    args.Add(var)
+                    If Err.Number = 0 Then
+                        args.Add(var)
+                    Else
+                        Console.WriteLine("VARIABLE ERROR")
+                        My.Computer.FileSystem.WriteAllText("log.log", "Variable error: " & Err.Description & vbNewLine, True)
+                    End If
                 Else
                     If IsNumeric(grouping) Then
                         args.Add(grouping)

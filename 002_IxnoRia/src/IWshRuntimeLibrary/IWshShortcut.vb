@@ -3,11 +3,11 @@ Imports System.Runtime.InteropServices
 Namespace IWshRuntimeLibrary
 
     ''' <summary>
-    ''' ComImport interfaces default to dual, so the GUID, the DispIds and the declaration order
-    ''' must all match the Windows Script Host shortcut interface. Reordering or renumbering members
-    ''' breaks the calls.
+    ''' The Windows Script Host shortcut interface. Declared as a dispatch interface, calls go by
+    ''' DispId alone, so the GUID and the DispIds must match it, while members it has and nothing
+    ''' here calls (Hotkey, RelativePath, Load) may be left out.
     ''' </summary>
-    <System.Runtime.InteropServices.ComImport(), System.Runtime.InteropServices.Guid("F935DC23-1CF0-11D0-ADB9-00C04FD58A0B"), System.Reflection.DefaultMember("FullName")> _
+    <System.Runtime.InteropServices.ComImport(), System.Runtime.InteropServices.Guid("F935DC23-1CF0-11D0-ADB9-00C04FD58A0B"), System.Runtime.InteropServices.InterfaceType(System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch), System.Reflection.DefaultMember("FullName")> _
     Public Interface IWshShortcut
 
         ' Properties:

@@ -65,7 +65,7 @@ Public Class InstallProgress
                     ' split, blank ones included. For example, with 3 copied of 9 pieces, 3 * 90 /
                     ' 9 = 30.
                     installationprogress = Math.Truncate((p * 90) / Split(files, vbCr).Count)
-                    Me.Update()
+                    Me.Refresh()
                 Catch ex As Exception
                     If ex.Message <> "" Then
                         If MsgBox("There was an error during a file update. You may continue, but we recommend you to abort Setup. Do you want to continue?" & vbNewLine & "Detalles del error: " & ex.Message, MsgBoxStyle.Critical Or MsgBoxStyle.YesNo, "Error") = MsgBoxResult.No Then
@@ -100,7 +100,7 @@ Public Class InstallProgress
         CreateShortCut(AppPath & "\" & AppShortcutExe, AppShortcutTitle, AppPath, AppName)
         CreateShortCut(AppPath & "\unins.exe", "Uninstall " & AppName, AppPath, AppName)
         installationprogress = 100
-        Update()
+        Refresh()
         ProgBarBack.BackColor = Color.Blue
         AppInfoDesc.Text = "Setup done. You may now run your program by using Start Menu icons."
         AppInstallationTitle.Text = "done"
@@ -143,8 +143,8 @@ Public Class InstallProgress
     End Sub
 
     Private Sub InstallProgress_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        ' 100 percent maps to a width of 450 pixels, so 50 gives 225. The Update calls elsewhere
-        ' force this repaint.
+        ' 100 percent maps to a width of 450 pixels, so 50 gives 225. The Refresh calls after each
+        ' change of installationprogress force this repaint.
         ProgBarFore.Width = ((installationprogress * 450) / 100)
 
     End Sub

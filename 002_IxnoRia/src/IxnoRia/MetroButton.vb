@@ -64,7 +64,7 @@ Public Class MetroButton
         End Set
 
     End Property
-    Private Sub MetroButton_ControlAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Me.ControlAdded
+    Private Sub MetroButton_ControlAdded(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ControlAdded, Me.HandleCreated
         Me.FlatStyle = FlatStyle.Flat
         Me.FlatAppearance.BorderColor = Color.White
 
