@@ -4,20 +4,20 @@ Namespace IxnoRia
 ''' </summary>
 Public Class MetroButton
     Inherits Button
-    Dim cl1 As Color = Color.SkyBlue
+    Dim hovcl As Color = Color.SkyBlue
     Dim norimg, hovimg, actimg, preimg As Image
     Dim usehovimg As Boolean
-    Dim oldcl, oldcl_, oldcl_2 As Color
+    Dim oldcl, oldpressbackcl, oldpressforecl As Color
 
     Public Property HoverColor() As Color
 
         Get
-            Return cl1
+            Return hovcl
 
         End Get
 
         Set(ByVal value As Color)
-            cl1 = value
+            hovcl = value
 
         End Set
 
@@ -74,8 +74,8 @@ Public Class MetroButton
     ''' therefore restores the hover look, not the original.
     ''' </summary>
     Private Sub MetroButton_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
-        oldcl_ = Me.BackColor
-        oldcl_2 = Me.ForeColor
+        oldpressbackcl = Me.BackColor
+        oldpressforecl = Me.ForeColor
 
         Me.BackColor = Color.White
         Me.ForeColor = Color.Black
@@ -119,8 +119,8 @@ Public Class MetroButton
 
     Private Sub MetroButton_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
 
-        Me.BackColor = oldcl_
-        Me.ForeColor = oldcl_2
+        Me.BackColor = oldpressbackcl
+        Me.ForeColor = oldpressforecl
 
         If usehovimg = True Then
 
