@@ -12,18 +12,17 @@ Public Class SetupDataCollect
     ''' Evento que se lanza al cargar la ventana.
     ''' </summary>
     Private Sub SetupDataCollect_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim fileReader As String
+        Dim setupconf As String
         ' Relative path, so setup.conf is looked up in the current working directory. A missing
         ' file throws here, before any control is set up.
-        fileReader = My.Computer.FileSystem.ReadAllText("setup.conf")
-        Dim Str = fileReader
+        setupconf = My.Computer.FileSystem.ReadAllText("setup.conf")
         ' Lines are split on CR alone. In a CRLF file every part after the first starts with LF,
         ' which the inner Replace strips. For example, "App\r\nDir\r\n" gives "App" and "\nDir",
         ' which become "App" and "Dir". Fewer than three CRs in the file makes the index throw.
-        appname = Replace(Replace(Replace(Split(Str, vbCr)(0), vbLf, ""), vbCr, ""), vbCrLf, "")
-        appsetupdir = Replace(Replace(Replace(Split(Str, vbCr)(1), vbLf, ""), vbCr, ""), vbCrLf, "")
-        appshortcuttitle = Replace(Replace(Replace(Split(Str, vbCr)(2), vbLf, ""), vbCr, ""), vbCrLf, "")
-        appshortcutexename = Replace(Replace(Replace(Split(Str, vbCr)(3), vbLf, ""), vbCr, ""), vbCrLf, "")
+        appname = Replace(Replace(Replace(Split(setupconf, vbCr)(0), vbLf, ""), vbCr, ""), vbCrLf, "")
+        appsetupdir = Replace(Replace(Replace(Split(setupconf, vbCr)(1), vbLf, ""), vbCr, ""), vbCrLf, "")
+        appshortcuttitle = Replace(Replace(Replace(Split(setupconf, vbCr)(2), vbLf, ""), vbCr, ""), vbCrLf, "")
+        appshortcutexename = Replace(Replace(Replace(Split(setupconf, vbCr)(3), vbLf, ""), vbCr, ""), vbCrLf, "")
         ' Preset so the folder dialog opens at Program Files the first time.
         FolderBrowserDialog.SelectedPath = My.Computer.FileSystem.SpecialDirectories.ProgramFiles
         CancelBtn.HoverColor = Color.IndianRed
