@@ -34,7 +34,7 @@ Public Class InstallProgress
 
     End Sub
     Public Sub performsetup(ByVal AppName As String, ByVal AppPath As String, ByVal AppShortcutExe As String, ByVal AppShortcutTitle As String)
-        Dim p As Integer
+        Dim copied As Integer
         Me.Update()
         Me.Update()
         ' CreateShortCut cancels using this field, so it must be set before any shortcut is made.
@@ -44,27 +44,27 @@ Public Class InstallProgress
         ' uninstall shortcut points to unins.exe in AppPath.
         files = files & vbNewLine & "unins.exe" & vbNewLine & "files.DAT"
         Dim registry As String = My.Computer.FileSystem.ReadAllText("registry.DAT")
-        Dim i As String
-        Dim i2 As String
+        Dim piece As String
+        Dim entry As String
         Dim rkey As String
         Dim rvalue As String
         Dim rdata As String
         ' Splitting on CR and then stripping CR and LF handles both CRLF and LF-free line ends.
-        For Each i In Split(files, vbCr)
-            i2 = Replace(Replace(Replace(i, vbCr, ""), vbLf, ""), vbCrLf, "")
-            If i2 = "" Then
+        For Each piece In Split(files, vbCr)
+            entry = Replace(Replace(Replace(piece, vbCr, ""), vbLf, ""), vbCrLf, "")
+            If entry = "" Then
             Else
 
                 Try
                     ' Names are relative, read from the current directory and placed under the
                     ' same relative path. Existing files are overwritten.
-                    My.Computer.FileSystem.CopyFile(i2, AppPath & "\" & i2, True)
-                    p = p + 1
+                    My.Computer.FileSystem.CopyFile(entry, AppPath & "\" & entry, True)
+                    copied = copied + 1
                     ' Only 90 of the 100 points go to file copies, so the bar reaches 100 only
                     ' after registry values and shortcuts. The divisor counts every piece of the
                     ' split, blank ones included. For example, with 3 copied of 9 pieces, 3 * 90 /
                     ' 9 = 30.
-                    installationprogress = Math.Truncate((p * 90) / Split(files, vbCr).Count)
+                    installationprogress = Math.Truncate((copied * 90) / Split(files, vbCr).Count)
                     Me.Refresh()
                 Catch ex As Exception
                     If ex.Message <> "" Then
@@ -79,14 +79,14 @@ Public Class InstallProgress
 
         If registry = "" Then
         Else
-            For Each i In Split(registry, vbCr)
-                i2 = Replace(Replace(Replace(i, vbCr, ""), vbLf, ""), vbCrLf, "")
-                If i2 <> "" Then
+            For Each piece In Split(registry, vbCr)
+                entry = Replace(Replace(Replace(piece, vbCr, ""), vbLf, ""), vbCrLf, "")
+                If entry <> "" Then
                     ' Each line is key=valuename=data. A line with fewer than two "=" signs
                     ' throws, and text after a third "=" is dropped.
-                    rkey = Split(i2, "=")(0)
-                    rvalue = Split(i2, "=")(1)
-                    rdata = Split(i2, "=")(2)
+                    rkey = Split(entry, "=")(0)
+                    rvalue = Split(entry, "=")(1)
+                    rdata = Split(entry, "=")(2)
                     My.Computer.Registry.SetValue(rkey, rvalue, rdata, RegistryValueKind.String)
                 End If
                 Update()
