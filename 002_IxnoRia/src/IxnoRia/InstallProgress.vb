@@ -7,9 +7,9 @@ Public Class InstallProgress
     Dim path As String
     Private Sub CreateShortCut(ByVal FileName As String, ByVal Title As String, ByVal SetupPath As String, ByVal AppName As String)
         Try
-            Dim shell As IWshRuntimeLibrary.WshShell = CType(CreateObject("WScript.Shell"), IWshRuntimeLibrary.WshShell)
+            Dim shell As IWshRuntimeLibrary.WshShell = CreateObject("WScript.Shell")
             ' The shortcut goes in the current user's Start Menu Programs folder as Title.lnk.
-            Dim mylnk As IWshRuntimeLibrary.IWshShortcut = CType(shell.CreateShortcut(My.Computer.FileSystem.SpecialDirectories.Programs + "\" + Title + ".lnk"), IWshRuntimeLibrary.IWshShortcut)
+            Dim mylnk As IWshRuntimeLibrary.IWshShortcut = shell.CreateShortcut(My.Computer.FileSystem.SpecialDirectories.Programs + "\" + Title + ".lnk")
             With mylnk
                 .TargetPath = FileName
                 .Description = Title
